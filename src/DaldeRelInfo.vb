@@ -153,6 +153,7 @@ Public Class DaldeRelInfo
         Try
             For Each nic As System.Net.NetworkInformation.NetworkInterface In System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces
                 m1 = nic.GetPhysicalAddress.ToString
+                If m1 = "" Then Continue For
                 maddr = m1
                 maddr = maddr.Insert(2, "-")
                 maddr = maddr.Insert(5, "-")
