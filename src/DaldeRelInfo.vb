@@ -502,7 +502,7 @@ Public Class DaldeRelInfo
     Public Function LoadProfile(ByVal FieldName As String) As String
         Dim FN As String = ""
         Try
-            FN = "UserProfile\Profile1.Upi"
+            FN = "UserProfile/Profile1.Upi"
 
             Dim ProfileXml As New Xml.XmlDocument
             ProfileXml.XmlResolver = Nothing

@@ -57,7 +57,7 @@ Public Class backup
         Dim xmlPath As String = ""
         Try
             ' Relative path, resolved against the current directory.
-            xmlPath = "UserProfile\Profile1.Upi"
+            xmlPath = "UserProfile/Profile1.Upi"
             Dim profilexml As New Xml.XmlDocument
             If Not File.Exists(xmlPath) Then
                 Return ""
