@@ -4,11 +4,12 @@ Public Class backup
     Dim bckupselpath As String = ""
     Private Sub btnChoosefolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChoosefolder.Click
         bckupfolderdialog.SelectedPath = "c:\dalderel\"
-        bckupfolderdialog.ShowDialog()
-        ' On cancel the preset path stays selected.
-        bckupselpath = bckupfolderdialog.SelectedPath
+        ' On cancel the text box keeps its path.
+        If bckupfolderdialog.ShowDialog() = DialogResult.OK Then
+            bckupselpath = bckupfolderdialog.SelectedPath
 
-        txtBckup.Text = bckupselpath
+            txtBckup.Text = bckupselpath
+        End If
     End Sub
 
     Private Sub bckupfolderdialog_HelpRequest(ByVal sender As Object, ByVal e As System.EventArgs) Handles bckupfolderdialog.HelpRequest
