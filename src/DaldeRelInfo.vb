@@ -191,7 +191,7 @@ Public Class DaldeRelInfo
     Private Sub SendBug_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCompInfo.Click
+    Private Sub btnCompInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCompInfo.Click
 
         Dim ComputerInfo As New ComputerInformation
         ComputerInfo.Show()
@@ -464,7 +464,7 @@ Public Class DaldeRelInfo
 
     End Sub
 
-    Private Sub Button1_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDwnldFix.Click
+    Private Sub btnDwnldFix_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDwnldFix.Click
         Dim fpath As String = LoadProfile("Update_Location") & "DaldeRel_fix.exe"
 
         Dim objFSI As New IO.FileInfo(fpath)
