@@ -133,12 +133,12 @@ Public Class DaldeRelInfo
 
     Function SaveTextToFile(ByVal strData As String, ByVal FullPath As String, Optional ByVal ErrInfo As String = "") As Boolean
         Dim bAns As Boolean = False
-        Dim objReader As StreamWriter
+        Dim objWriter As StreamWriter
 
         Try
-            objReader = New StreamWriter(FullPath, True)
-            objReader.Write(strData & Environment.NewLine)
-            objReader.Close()
+            objWriter = New StreamWriter(FullPath, True)
+            objWriter.Write(strData & Environment.NewLine)
+            objWriter.Close()
             bAns = True
         Catch Ex As Exception
             ErrInfo = Ex.Message
@@ -440,15 +440,15 @@ Public Class DaldeRelInfo
 
     Private Sub advanced_btn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles advanced_btn.Click
 
-        Dim RootDirect As String = Application.StartupPath.ToString
+        Dim advancedPath As String = Application.StartupPath.ToString
 
 
-        RootDirect += "\DaldeRelInfo.exe"
+        advancedPath += "\DaldeRelInfo.exe"
 
 
-        If File.Exists(RootDirect) Then
+        If File.Exists(advancedPath) Then
 
-            Process.Start(RootDirect)
+            Process.Start(advancedPath)
             Me.Close()
 
 

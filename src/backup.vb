@@ -90,12 +90,12 @@ Public Class backup
 
     End Sub
     Public Function getuserid() As String
-        Dim filebondsstock As String
-        Dim sf() As String
-        filebondsstock = Application.StartupPath & "\" & "ftd.ssi"
-        sf = Read_from_File(filebondsstock)
+        Dim ftd_ssi As String
+        Dim ftd() As String
+        ftd_ssi = Application.StartupPath & "\" & "ftd.ssi"
+        ftd = Read_from_File(ftd_ssi)
         ' Needs ftd.ssi with at least two lines; the id is the second line.
-        Return sf(1)
+        Return ftd(1)
 
     End Function
     Public Function Read_from_File(ByVal FileFullPath As String) As String()
