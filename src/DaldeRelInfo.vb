@@ -440,7 +440,7 @@ Public Class DaldeRelInfo
 
     Private Sub advanced_btn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles advanced_btn.Click
 
-        Dim advancedPath As String = Application.StartupPath.ToString
+        Dim advancedPath As String = Application.StartupPath
 
 
         advancedPath += "\DaldeRelInfo.exe"

@@ -17,7 +17,7 @@ Public Class backup
     End Sub
 
     Private Sub btnLoadLayout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadLayout.Click
-        Dim selpath As New String("")
+        Dim selpath As String
         bckupselpath = txtBckup.Text
         selpath = bckupselpath + "\app_db\bondlist.mdb"
         Dim lPath As String = Application.StartupPath
